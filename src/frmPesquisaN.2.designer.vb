@@ -1,0 +1,65 @@
+Partial Class frmPesquisaN
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents rdoDontPrint As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoPrint As System.Windows.Forms.RadioButton
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtnstrHeaderText As System.Windows.Forms.TextBox
+    Friend WithEvents txtResultDetails As System.Windows.Forms.TextBox
+    Friend WithEvents btnPasteFromClipboard As System.Windows.Forms.Button
+    Friend WithEvents btnPasteFromClipboard1 As System.Windows.Forms.Button
+    Friend WithEvents lstResults As System.Windows.Forms.ListBox
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents btnExecute As System.Windows.Forms.Button
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents creditos As System.Windows.Forms.Label
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents txtStrHeaderUnidadeNucleo As System.Windows.Forms.TextBox
+    Friend WithEvents txtStrHeaderUnidadeseccao As System.Windows.Forms.TextBox
+    Friend WithEvents txtStrHeaderUnidadeComarca As System.Windows.Forms.TextBox
+    Friend WithEvents lblStrHeaderUnidadeseccao As System.Windows.Forms.Label
+    Friend WithEvents lblStrHeaderUnidadeNucleo As System.Windows.Forms.Label
+    Friend WithEvents lblStrHeaderUnidadeComarca As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtStrHeaderLog As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtStrHeaderExport As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtStrHeaderQpdf As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Tab2 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents txtStrHeaderAdmin As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents txtStrHeaderErrorReport As System.Windows.Forms.TextBox
+    Friend WithEvents txtStrHeaderOutput As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
+    Friend WithEvents btnCopyResultDetails As System.Windows.Forms.Button
+    Friend WithEvents btnsync As System.Windows.Forms.Button
+    Friend WithEvents btnCopyResultDetails1 As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents lstResultsRef As System.Windows.Forms.ListBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents txtResultDetailsRef As System.Windows.Forms.TextBox
+    Friend WithEvents TabPage7 As System.Windows.Forms.TabPage
+    Friend WithEvents lblSubject As System.Windows.Forms.Label
+    Friend WithEvents txtNuipc As System.Windows.Forms.TextBox
+    Friend WithEvents lblDate As System.Windows.Forms.Label
+    Friend WithEvents lblTime As System.Windows.Forms.Label
+    Friend WithEvents txtNstrHeader As System.Windows.Forms.TextBox
+    Friend WithEvents cmdCopyNstrHeader As System.Windows.Forms.Button
+    Friend WithEvents cmdCopyNuipc As System.Windows.Forms.Button
+    Friend WithEvents cmdCopyassunto As System.Windows.Forms.Button
+
+End Class

@@ -1,0 +1,30 @@
+Partial Public Class frmPesquisaN
+    Inherits Form
+
+    Private Sub SendEmailWithAttachmentsAndPrint()
+
+        Dim strHeaderExport As String = txtStrHeaderExport.Text
+        ' No separator is added, so a folder typed in the text box must end with a path
+        ' separator.
+        Dim strfilename As String = strHeaderExport + nstrHeaderText + ".pdf"
+
+        ' Verificar se o arquivo é um PDF
+        If System.IO.Path.GetExtension(strfilename) = ".pdf" Then
+            ' Imprimir o documento na impressora padrao de pdf
+            Dim result As Long
+            result = ShellExecute(0, "print", strfilename, vbNullString, vbNullString, vbHide)
+            ' Blocks the calling thread, so the form freezes while printing starts.
+            WaitSeconds(5)
+            On Error Resume Next
+            On Error GoTo 0
+        End If
+
+    End Sub
+
+    Private Sub WaitSeconds(Seconds As Integer)
+
+        System.Threading.Thread.Sleep(Seconds * 1000)
+
+    End Sub
+
+End Class
