@@ -74,10 +74,12 @@ Partial Public Class frmPesquisaN
         Else
             ' Criar ficheiro com valores padrão e guardar
             SetDefaultConfigurationValues()
-            ' On first run the defaults are written to disk, so later starts take the
-            ' LoadConfiguration branch. Only the file's existence is checked, so an existing empty
-            ' or damaged file still goes to LoadConfiguration.
+            ' On first run the defaults are written to disk and loaded back, so the form shows the
+            ' saved values as later starts, which take the LoadConfiguration branch, do. Only the
+            ' file's existence is checked, so an existing empty or damaged file still goes to
+            ' LoadConfiguration.
             SaveConfiguration()
+            LoadConfiguration()
         End If
 
         ' Mostrar o número de e-mails nos últimos 15 dias

@@ -10,6 +10,8 @@ Imports Word = Microsoft.Office.Interop.Word
 Partial Public Class frmPesquisaN
     Inherits System.Windows.Forms.Form
 
+    ' The last e-mail exported, to which Executefull attaches the merged PDF.
+    Private lastProcessedEmail As Outlook.MailItem
 
     Private Sub SaveAndMergeEmails()
 
@@ -393,7 +395,7 @@ Partial Public Class frmPesquisaN
         If Not Directory.Exists(outputFolderPath) Then Directory.CreateDirectory(outputFolderPath)
 
         ' Construct the arguments for qpdf
-        Dim arguments As String = $"""{qpdfPath}"" --empty --pages ""{folderPath}*.pdf"" -- ""{outputFolderPath}{strFileName}"
+        Dim arguments As String = $"""{qpdfPath}"" --empty --pages ""{folderPath}*.pdf"" -- ""{outputFolderPath}{strFileName}"""
 
         ' Execute the qpdf command
         Shell(arguments, AppWinStyle.Hide, False)
@@ -430,7 +432,7 @@ Partial Public Class frmPesquisaN
             End Using
         Else
             ' If the log file exists, read its content
-            Dim lines As String() = File.ReadAllText(logFilePath).Split(New String() {vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
+            Dim lines As String() = File.ReadAllText(logFilePath).Split(New String() {vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
             Dim dateExists As Boolean = False
 
             ' Update the existing date or add a new date entry
@@ -555,7 +557,7 @@ Partial Public Class frmPesquisaN
         Dim startDate As Date = DateAdd("d", -14, endDate)
 
         ' Split log content into lines
-        Dim lines() As String = Split(logContent, vbCrLf)
+        Dim lines() As String = logContent.Split(New String() {vbCrLf, vbLf}, StringSplitOptions.None)
         Dim currentDate As Date
         Dim count As Long
         Dim line As String
@@ -621,5 +623,36 @@ Partial Public Class frmPesquisaN
     End Sub
 
 
+    ''' <summary>
+    ''' Empties the export folder: its files and its subfolders.
+    ''' </summary>
+    Private Sub DeleteFolderContents()
+        For Each filePath As String In Directory.GetFiles(txtStrHeaderExport.Text)
+            File.Delete(filePath)
+        Next
+        For Each subFolder As String In Directory.GetDirectories(txtStrHeaderExport.Text)
+            Directory.Delete(subFolder, True)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Keeps only the newest maxLines lines, the last ones of the file.
+    ''' </summary>
+    Private Sub LimitLinesInFile(filePath As String, maxLines As Integer)
+        Dim lines As String() = File.ReadAllLines(filePath)
+        If lines.Length > maxLines Then
+            File.WriteAllLines(filePath, lines.Skip(lines.Length - maxLines))
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Attaches the merged PDF written by MergePDFs to the last exported e-mail and saves it.
+    ''' </summary>
+    Private Sub Executefull()
+        If lastProcessedEmail Is Nothing Then Exit Sub
+        Dim pdfFilePath As String = txtStrHeaderOutput.Text & CleanFileName(nstrHeaderText) & ".pdf"
+        lastProcessedEmail.Attachments.Add(pdfFilePath)
+        lastProcessedEmail.Save()
+    End Sub
 
 End Class

@@ -1,6 +1,11 @@
 Partial Public Class frmPesquisaN
     Inherits Form
 
+    ' Declared with DllImport, which passes vbNullString as NULL.
+    <System.Runtime.InteropServices.DllImport("shell32.dll", EntryPoint:="ShellExecuteA")>
+    Private Shared Function ShellExecute(ByVal hwnd As IntPtr, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
+    End Function
+
     Private Sub SendEmailWithAttachmentsAndPrint()
 
         Dim strHeaderExport As String = txtStrHeaderExport.Text

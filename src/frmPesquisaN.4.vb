@@ -134,10 +134,10 @@ Partial Public Class frmPesquisaN
                 ' Caso de arquivos comprimidos
             Case ".zip"
                 ' Extraia (descompacte) o ficheiro para um diretório temporário
-                Dim extractDir As String = Path.Combine(strFolderPath, Path.GetRandomFileName())
-                ' The random subfolder lies under strFolderPath, so every extracted path passes
-                ' the StartsWith test. Extracted PDFs stay where they are, and the closing
-                ' deletion skips extracted files. The whole tree is then removed recursively.
+                Dim extractDir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+                ' The random folder lies outside strFolderPath, so extracted PDFs are moved into
+                ' it and the other extracted files are deleted once converted. The whole tree is
+                ' then removed recursively.
                 Directory.CreateDirectory(extractDir)
                 ' Descompacta o ficheiro .zip para o diretório extractDir
                 ZipFile.ExtractToDirectory(filePath, extractDir)
@@ -178,6 +178,37 @@ Partial Public Class frmPesquisaN
         'Apaga o ficheiro original apos converter, (caso nao seja formato PDF nem esteja na pasta raiz, apenas para evitar redundância no final do Ficheiro)
         If Not fileExtension = ".pdf" And (Not filePath.StartsWith(strFolderPath)) Then File.Delete(filePath)
 
+    End Sub
+
+    ''' <summary>
+    ''' Writes strFolderPath\name.pdf: the image fitted to one A4 page.
+    ''' </summary>
+    Private Sub ConvertImageToPDF(filePath As String, strFolderPath As String)
+        Dim pngBytes As New MemoryStream()
+        Using imageStream As New FileStream(filePath, FileMode.Open, FileAccess.Read)
+            Using picture As System.Drawing.Image = System.Drawing.Image.FromStream(imageStream)
+                picture.Save(pngBytes, System.Drawing.Imaging.ImageFormat.Png)
+            End Using
+        End Using
+
+        Dim document As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4)
+        Using output As New FileStream(Path.Combine(strFolderPath, Path.GetFileNameWithoutExtension(filePath) & ".pdf"), FileMode.Create)
+            iTextSharp.text.pdf.PdfWriter.GetInstance(document, output)
+            document.Open()
+            Dim image As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(pngBytes.ToArray())
+            image.ScaleToFit(document.PageSize.Width - document.LeftMargin - document.RightMargin, document.PageSize.Height - document.TopMargin - document.BottomMargin)
+            document.Add(image)
+            document.Close()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Converts every file of an extracted tree, subfolders included.
+    ''' </summary>
+    Private Sub ProcessDirectory(directoryPath As String, strFolderPath As String, i As Integer, j As Integer, ByRef Counter As Integer)
+        For Each filePath As String In Directory.GetFiles(directoryPath, "*", SearchOption.AllDirectories)
+            ConvertFileToPDF(filePath, strFolderPath, i, j, Counter)
+        Next
     End Sub
 
 End Class

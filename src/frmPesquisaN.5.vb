@@ -101,6 +101,26 @@ Partial Public Class frmPesquisaN
         End Try
     End Function
 
+    ''' <summary>
+    ''' Appends a dated line to config\error_log.txt.
+    ''' </summary>
+    Private Sub LogError(message As String)
+        Dim logFilePath As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "OJTools", "ExportarEmails", "config", "error_log.txt")
+        File.AppendAllText(logFilePath, DateTime.Now.ToString("dd-MM-yyyy HH:mm:ss") & " - " & message & Environment.NewLine)
+    End Sub
+
+    Private Function GetScriptPath(scriptName As String) As String
+        Return Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "OJTools", "ExportarEmails", "scripts", scriptName)
+    End Function
+
+    Private Sub InvokeOnMainThread(action As Action)
+        If Me.InvokeRequired Then
+            Me.Invoke(action)
+        Else
+            action()
+        End If
+    End Sub
+
     Private Async Sub Btnsync_Click(sender As Object, e As EventArgs) Handles btnsync.Click
         Try
             ' The buttons stay off until every script has run in order; Finally turns them back on

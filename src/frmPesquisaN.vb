@@ -107,10 +107,11 @@ Partial Public Class frmPesquisaN
         txtStrHeaderUnidadeComarca.Text = "Comarca Lisboa Norte"
         txtStrHeaderUnidadeNucleo.Text = "Nucleo Loures"
         txtStrHeaderUnidadeseccao.Text = "Unidade Central(MP)"
-        ' The three working folders live under MyDocuments\AlreVo\ExportarEmails, the same tree
-        ' where BtnExecute_Click writes SelectedOption.txt.
+        ' The export and qpdf folders live under MyDocuments\AlreVo\ExportarEmails, the same tree
+        ' where BtnExecute_Click writes SelectedOption.txt. The log folder is the config folder
+        ' under MyDocuments\OJTools\ExportarEmails, where DisplayLast15DaysCount reads log.txt.
         txtStrHeaderExport.Text = System.IO.Path.Combine(System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyDocuments), "AlreVo", "ExportarEmails", "temp")
-        txtStrHeaderLog.Text = System.IO.Path.Combine(System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyDocuments), "AlreVo", "ExportarEmails", "config")
+        txtStrHeaderLog.Text = System.IO.Path.Combine(System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyDocuments), "OJTools", "ExportarEmails", "config")
         txtStrHeaderQpdf.Text = System.IO.Path.Combine(System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyDocuments), "AlreVo", "ExportarEmails", "qpdf")
         txtStrHeaderAdmin.Text = "suporte@ferramentas.example"
         txtStrHeaderErrorReport.Text = "suporte@ferramentas.example"
@@ -289,15 +290,15 @@ Partial Public Class frmPesquisaN
         Catch ex As Exception
             MsgBox($"erro {ex.Message}")
         End Try
-        ' This runs whether the save succeeded or failed. The form is closed before the ribbon
-        ' rescans with FindTextPatterns.
-        Me.Close()
-        Ribbon1.CurrentInstance.FindTextPatterns(Nothing)
     End Sub
 
     Private Sub BtnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         ' Sauvegarder la configuration
         SaveConfiguration()
+        ' This runs whether the save succeeded or failed. The form is closed before the ribbon
+        ' rescans with FindTextPatterns into a new form, which loads the saved file.
+        Me.Close()
+        Ribbon1.CurrentInstance.FindTextPatterns(Nothing)
     End Sub
 
     ''' <summary>
@@ -404,10 +405,102 @@ Partial Public Class frmPesquisaN
             End If
         End If
     End Sub
-    Private Sub BtnCopyResultDetails_Click(sender As Object, e As EventArgs)
+    Private Sub BtnCopyResultDetails_Click(sender As Object, e As EventArgs) Handles btnCopyResultDetails.Click, btnCopyResultDetailsf4.Click, btnCopyResultDetails1.Click
         If Not String.IsNullOrEmpty(txtResultDetails.Text) Then
             Clipboard.SetText(txtResultDetails.Text)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Same rule as the NUIPC copy buttons, for the reference.
+    ''' </summary>
+    Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles Button1.Click, Button2.Click
+        CopyText(txtResultDetailsRef.Text)
+    End Sub
+
+    Private Sub CmdCopyNuipc_Click(sender As Object, e As EventArgs) Handles cmdCopyNuipc.Click
+        CopyText(txtNuipc.Text)
+    End Sub
+
+    Private Sub CmdCopyNstrHeader_Click(sender As Object, e As EventArgs) Handles cmdCopyNstrHeader.Click
+        CopyText(txtNstrHeader.Text)
+    End Sub
+
+    Private Sub CmdCopyassunto_Click(sender As Object, e As EventArgs) Handles cmdCopyassunto.Click
+        CopyText(lblSubject.Text)
+    End Sub
+
+    Private Sub CopyText(text As String)
+        If Not String.IsNullOrEmpty(text) Then
+            Clipboard.SetText(text)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Fills the screens from the files the program writes: Historico from registo.txt, the
+    ''' detection patterns from regex_ref.txt, the HabilusMail tree and the mode last used. A file
+    ''' that doesn't exist yet leaves its screen empty.
+    ''' </summary>
+    Private Sub FrmPesquisaN_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Dim registoPath As String = Path.Combine(Path.GetDirectoryName(configFilePath), "registo.txt")
+        If File.Exists(registoPath) Then
+            Dim lines As String() = File.ReadAllLines(registoPath)
+            lstLogData.Items.AddRange(lines.Skip(Math.Max(0, lines.Length - 100)).ToArray())
+            If lines.Length > 0 Then
+                ' "dd-MM-yyyy HH:mm,NUIPC,reference,subject": the subject may itself hold commas.
+                Dim latest As String() = lines(lines.Length - 1).Split(New Char() {","c}, 4)
+                lblTime.Text = latest(0).Split(" "c)(0)
+                lblDate.Text = latest(0).Split(" "c)(1)
+                txtNuipc.Text = latest(1)
+                txtNstrHeader.Text = latest(2)
+                lblSubject.Text = latest(3)
+            End If
+        End If
+
+        Dim refPath As String = Path.Combine(Path.GetDirectoryName(configFilePath), "regex_ref.txt")
+        If File.Exists(refPath) Then rtbRef.Text = File.ReadAllText(refPath)
+
+        ShowOutputFolder()
+
+        Dim optionPath As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "AlreVo", "ExportarEmails", "config", "SelectedOption.txt")
+        If File.Exists(optionPath) Then
+            Select Case File.ReadAllText(optionPath)
+                Case "Print"
+                    rdoPrint.Checked = True
+                Case "Email"
+                    rdoEmail.Checked = True
+                Case "Email1"
+                    rdoEmail1.Checked = True
+                Case "DontPrint"
+                    rdoDontPrint.Checked = True
+            End Select
+        End If
+    End Sub
+
+    Private Sub BtnSaveRef_Click(sender As Object, e As EventArgs) Handles btnSaveRef.Click
+        File.WriteAllText(Path.Combine(Path.GetDirectoryName(configFilePath), "regex_ref.txt"), rtbRef.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Shows the files of the HabilusMail (output) folder.
+    ''' </summary>
+    Private Sub ShowOutputFolder()
+        FolderTreeView.Nodes.Clear()
+        If Not Directory.Exists(txtStrHeaderOutput.Text) Then Exit Sub
+        Dim folderNode As TreeNode = FolderTreeView.Nodes.Add(txtStrHeaderOutput.Text)
+        For Each filePath As String In Directory.GetFiles(txtStrHeaderOutput.Text)
+            folderNode.Nodes.Add(Path.GetFileName(filePath))
+        Next
+        folderNode.Expand()
+    End Sub
+
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        If Directory.Exists(txtStrHeaderOutput.Text) Then
+            For Each filePath As String In Directory.GetFiles(txtStrHeaderOutput.Text)
+                File.Delete(filePath)
+            Next
+        End If
+        ShowOutputFolder()
     End Sub
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         Close()
