@@ -198,12 +198,6 @@ Namespace Microsoft.Office.Interop.Outlook
             Return att
         End Function
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return Items.Count
-            End Get
-        End Property
-
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return Items.ToList().GetEnumerator()
         End Function
