@@ -1,6 +1,7 @@
 ' Stand-in for Outlook, the host program: it opens a mailbox folder of .eml files, loads the
 ' add-in by reflection as Outlook loads an add-in, raises each ribbon's Load and shows one Explorer
-' window: the ribbons' tabs, groups and buttons above a multi-select list of the mails.
+' window: the ribbons' tabs, groups and buttons above a multi-select list of the mails. An error
+' that an add-in handler doesn't catch is shown in the exception dialog, and Outlook stays open.
 Imports System.Reflection
 Imports Microsoft.Office.Tools.Ribbon
 Imports OutlookApp = Microsoft.Office.Interop.Outlook.Application
@@ -16,7 +17,15 @@ Public Class Host
     <STAThread>
     Public Shared Sub Main(args As String())
         System.Windows.Forms.Application.EnableVisualStyles()
+        AddHandler System.Windows.Forms.Application.ThreadException, AddressOf ShowError
         System.Windows.Forms.Application.Run(New Host(IO.Path.GetFullPath(If(args.Length > 0, args(0), "."))))
+    End Sub
+
+    ''' <summary>Shows the exception as .NET does: Abort quits, Ignore goes on.</summary>
+    Private Shared Sub ShowError(sender As Object, e As Threading.ThreadExceptionEventArgs)
+        Using dialog As New ThreadExceptionDialog(e.Exception)
+            If dialog.ShowDialog() = DialogResult.Abort Then System.Windows.Forms.Application.Exit()
+        End Using
     End Sub
 
     Public Sub New(mailbox As String)
