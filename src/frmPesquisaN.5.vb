@@ -105,7 +105,7 @@ Partial Public Class frmPesquisaN
     ''' Appends a dated line to config\error_log.txt.
     ''' </summary>
     Private Sub LogError(message As String)
-        Dim logFilePath As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "OJTools", "ExportarEmails", "config", "error_log.txt")
+        Dim logFilePath As String = Path.Combine(Path.GetDirectoryName(configFilePath), "error_log.txt")
         File.AppendAllText(logFilePath, DateTime.Now.ToString("dd-MM-yyyy HH:mm:ss") & " - " & message & Environment.NewLine)
     End Sub
 
