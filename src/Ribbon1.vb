@@ -255,14 +255,20 @@ Public Class Ribbon1
                     ' same-named attachments do not collide.
                     Dim tempPath As String = Path.Combine(Path.GetTempPath(), Path.GetFileName(attachment.FileName))
                     attachment.SaveAsFile(tempPath)
-                    Dim pdfText As String = PDFProcessor.ExtractTextFromPDF(tempPath)
+                    Dim pdfText As String = String.Empty
+                    ' An encrypted or damaged PDF, whose text can't be extracted, is treated as
+                    ' having none, and the temp file is deleted either way.
+                    Try
+                        pdfText = PDFProcessor.ExtractTextFromPDF(tempPath)
+                    Catch ex As System.Exception
+                        pdfText = String.Empty
+                    Finally
+                        File.Delete(tempPath)
+                    End Try
                     For Each pattern As String In patterns
-                        ' The PDF text fills both text slots, so SearchPattern scans it twice.
-                        hasMatches = SearchPattern(pattern, pdfText, pdfText, myForm, patterns_ref, True) Or hasMatches
+                        ' The PDF text fills the subject slot only, so SearchPattern scans it once.
+                        hasMatches = SearchPattern(pattern, pdfText, String.Empty, myForm, patterns_ref, True) Or hasMatches
                     Next
-                    ' Reached only if saving and extraction succeed. An exception leaves the temp
-                    ' file behind and ends the scan.
-                    File.Delete(tempPath)
                 End If
             Next
         End If
@@ -278,9 +284,15 @@ Public Class Ribbon1
     Public Function SearchPattern(strPattern As String, strSubject As String, strBody As String, ByRef myForm As frmPesquisaN, patterns_ref As String(), isAttachment As Boolean) As Boolean
         ' Regex for dash replacement
         Dim dashRegex As New Regex("(?<=[0-9]|\s)-(?=[0-9]|\s)")
-        ' An invalid pattern line throws ArgumentException here. It is not caught in this method
-        ' or its caller.
-        Dim patternRegex As New Regex(strPattern)
+        ' A blank or invalid pattern line matches nothing: a blank one would match everywhere, an
+        ' invalid one throws ArgumentException.
+        If String.IsNullOrWhiteSpace(strPattern) Then Return False
+        Dim patternRegex As Regex
+        Try
+            patternRegex = New Regex(strPattern)
+        Catch ex As ArgumentException
+            Return False
+        End Try
         Dim hasMatches As Boolean = False
 
         ' Determine which ListBox to add results to

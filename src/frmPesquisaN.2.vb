@@ -93,7 +93,12 @@ Partial Public Class frmPesquisaN
                 End If
 
                 For Each currentAttachment In mail.Attachments
-                    Dim cid As String = currentAttachment.PropertyAccessor.GetProperty("http://schemas.microsoft.com/mapi/proptag/0x3712001F")
+                    Dim cid As String = ""
+                    Try
+                        cid = currentAttachment.PropertyAccessor.GetProperty("http://schemas.microsoft.com/mapi/proptag/0x3712001F")
+                    Catch ex As COMException
+                        ' An ordinary attachment has no content-ID property, and reading it raises an error.
+                    End Try
                     ' The "2-" prefix sorts attachments after the "1-Email" bodies when files are
                     ' taken in name order.
                     Dim savePath As String = folderPath & "\" & "2-" & EmailNumber.ToString("") & "Att" & currentAttachmentNumber.ToString("000") & "_2-" & AttachmentNumber & "-" & Path.GetFileName(currentAttachment.FileName)
@@ -397,10 +402,15 @@ Partial Public Class frmPesquisaN
         ' Construct the arguments for qpdf
         Dim arguments As String = $"""{qpdfPath}"" --empty --pages ""{folderPath}*.pdf"" -- ""{outputFolderPath}{strFileName}"""
 
-        ' Execute the qpdf command
-        Shell(arguments, AppWinStyle.Hide, False)
+        ' Execute the qpdf command and wait for it, so the merged PDF is whole before it is used
+        Shell(arguments, AppWinStyle.Hide, True)
 
         Dim pdfFilePath As String = Path.Combine(outputFolderPath, strFileName)
+        ' A failed merge (a damaged PDF, say) writes nothing: it is neither printed, shared nor counted.
+        If Not File.Exists(pdfFilePath) Then
+            MsgBox("Erro: " & pdfFilePath & " não foi criado", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
 
         Clipboard.SetText(strFileName)
         ' rdoEmail both prints and e-mails; rdoEmail1 only e-mails.
@@ -646,11 +656,12 @@ Partial Public Class frmPesquisaN
     End Sub
 
     ''' <summary>
-    ''' Attaches the merged PDF written by MergePDFs to the last exported e-mail and saves it.
+    ''' Attaches the merged PDF written by MergePDFs, if the merge wrote it, to the last exported
+    ''' e-mail and saves it.
     ''' </summary>
     Private Sub Executefull()
-        If lastProcessedEmail Is Nothing Then Exit Sub
         Dim pdfFilePath As String = txtStrHeaderOutput.Text & CleanFileName(nstrHeaderText) & ".pdf"
+        If lastProcessedEmail Is Nothing OrElse Not File.Exists(pdfFilePath) Then Exit Sub
         lastProcessedEmail.Attachments.Add(pdfFilePath)
         lastProcessedEmail.Save()
     End Sub

@@ -36,16 +36,16 @@ Partial Public Class frmPesquisaN
                 Dim mailItem As Outlook.MailItem = outlookApp.CreateItemFromTemplate(filePath)
 
                 ' Converta a mensagem para PDF
-                ConvertEmailToPDF(mailItem, filePath.Replace(".msg", ".pdf"))
+                ConvertEmailToPDF(mailItem, strOut)
 
-                ' Guarde os anexos do email no diretório
-                For Each attachment As Outlook.Attachment In mailItem.Attachments
+                ' Guarde os anexos do email no diretório. The loop runs over a copy of the list, as
+                ' each attachment is deleted from the mail below.
+                For Each attachment As Outlook.Attachment In mailItem.Attachments.Cast(Of Outlook.Attachment)().ToList()
                     Dim SavePath As String = Path.Combine(strFolderPath, Path.GetFileName(attachment.FileName))
                     attachment.SaveAsFile(SavePath)
                     ' Attachments are saved into the root folder, so after conversion the closing
-                    ' deletion never removes them. The literal 0 passed ByRef means counts from
-                    ' this call never reach the caller's Counter.
-                    ConvertFileToPDF(SavePath, strFolderPath, 0, 0, 0)
+                    ' deletion never removes them. Counter is passed on, as for a zip's files.
+                    ConvertFileToPDF(SavePath, strFolderPath, 0, 0, Counter)
 
                     ' Delete the attachment file
                     attachment.Delete()
@@ -152,6 +152,9 @@ Partial Public Class frmPesquisaN
             Case ".mp4", ".mkv", ".flv", ".avi", ".wmv", ".mp3", ".wav", ".flac", ".aac", ".ogg", ".mov", ".m4v", ".3gp", ".webm", ".mpeg", ".mpg", ".vob", ".ogv", ".rm", ".rmvb", ".asf", ".ts", ".divx", ".dat", ".swf", ".mts", ".m2ts", ".dv", ".wma", ".m4a", ".alac", ".aiff", ".dsd", ".mid", ".midi", ".ra", ".ape", ".opus", ".amr", ".ac3", ".au", ".mp2", ".pcm"
                 ' Don´t convert
                 Call MsgBox("Atenção: Video/audio detectados, verifique a pasta HabilusMail", MsgBoxStyle.Exclamation)
+                ' One from outside the root (a zip's) is moved in, so MoveAudioVideoFiles hands it on.
+                Dim keptPath As String = Path.Combine(strFolderPath, Path.GetFileName(filePath))
+                If Not filePath.StartsWith(strFolderPath) AndAlso Not File.Exists(keptPath) Then File.Move(filePath, keptPath)
 
                 ' Caso de arquivos PDF
             Case ".pdf"
@@ -169,9 +172,11 @@ Partial Public Class frmPesquisaN
                 ' Leaving here skips the closing deletion, since the file has already been moved.
                 Exit Sub
 
-            ' Unlisted extensions, like the audio and video case, still reach the deletion below
-            ' when they lie outside strFolderPath.
+            ' Unlisted extensions are not converted. Like the audio and video case, one from outside
+            ' strFolderPath is moved into it, unless a file there has its name.
             Case Else
+                Dim keptPath As String = Path.Combine(strFolderPath, Path.GetFileName(filePath))
+                If Not filePath.StartsWith(strFolderPath) AndAlso Not File.Exists(keptPath) Then File.Move(filePath, keptPath)
 
         End Select
 

@@ -72,15 +72,17 @@ Partial Public Class frmPesquisaN
             If String.IsNullOrEmpty(scriptPath) OrElse Not File.Exists(scriptPath) Then
                 Throw New FileNotFoundException($"Script '{scriptName}' not found.")
             End If
-            Process.Start(scriptPath)
+            Process.Start(scriptPath)?.Dispose()
             ' Whatever is on the clipboard after one second is taken as the script's output.
             Await Task.Delay(1000)
             Dim scriptText As String = Await GetClipboardTextAsync()
             InvokeOnMainThread(Sub() targetTextBox.Text = scriptText)
             Dim statusFilePath As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "OJTools", "ExportarEmails", "temp", statusFileName)
-            ' The task does not finish until the script writes its status file, checked every 100
-            ' ms.
+            ' The task waits for the script to write its status file, checked every 100 ms, for at
+            ' most 10 seconds: a script that fails or never writes it is logged as timed out.
+            Dim deadline As DateTime = DateTime.Now.AddSeconds(10)
             While Not File.Exists(statusFilePath)
+                If DateTime.Now > deadline Then Throw New TimeoutException($"Script '{scriptName}' did not write '{statusFileName}'.")
                 Await Task.Delay(100)
             End While
             ' Deleting the file makes the next run wait for a fresh one.

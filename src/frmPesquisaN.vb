@@ -29,73 +29,74 @@ Partial Public Class frmPesquisaN
 
     ''' <summary>
     ''' Reads the settings file as key=value lines. A key that isn't listed is ignored, and a
-    ''' control whose key is missing keeps its current value. If an exception is thrown while
-    ''' reading, execution never reaches Close and the reader stays open.
+    ''' control whose key is missing keeps its current value. The reader is closed even when a
+    ''' line throws while it is read.
     ''' </summary>
     Private Sub LoadConfiguration()
         configFile = New StreamReader(configFilePath)
-
-        While Not configFile.EndOfStream
-            ' Every line must contain "=", otherwise reading configLine(1) throws. A value that
-            ' itself contains "=" is cut at that character, so "a=b=c" loads as "b".
-            Dim configLine() As String = configFile.ReadLine().Split("=")
-            Select Case configLine(0)
-                Case "strHeaderUnidadeComarca"
-                    txtStrHeaderUnidadeComarca.Text = configLine(1)
-                Case "strHeaderUnidadeNucleo"
-                    txtStrHeaderUnidadeNucleo.Text = configLine(1)
-                Case "strHeaderUnidadeseccao"
-                    txtStrHeaderUnidadeseccao.Text = configLine(1)
-                Case "strHeaderExport"
-                    txtStrHeaderExport.Text = configLine(1)
-                Case "strHeaderLog"
-                    txtStrHeaderLog.Text = configLine(1)
-                Case "strHeaderQpdf"
-                    txtStrHeaderQpdf.Text = configLine(1)
-                Case "strHeaderAdmin"
-                    txtStrHeaderAdmin.Text = configLine(1)
-                Case "strHeaderErrorReport"
-                    txtStrHeaderErrorReport.Text = configLine(1)
-                Case "strHeaderOutput"
-                    txtStrHeaderOutput.Text = configLine(1)
-                Case "chkEnableHeader"
-                    ' An empty value counts as checked. Boolean.Parse accepts "True" or "False" in
-                    ' any letter case and throws on anything else. That is why SaveConfiguration
-                    ' writes Checked.ToString().
-                    chkEnableHeader.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
-                Case "chkSkipMergePDF"
-                    chkSkipMergePDF.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
-                Case "chkDisplayUnidadeComarca"
-                    chkDisplayUnidadeComarca.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
-                Case "chkDisplayUnidadeNucleo"
-                    chkDisplayUnidadeNucleo.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
-                Case "chkDisplayUnidadeseccao"
-                    chkDisplayUnidadeseccao.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
-                Case "chkDisplayUserName"
-                    chkDisplayUserName.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
-                Case "chkDisplayDataRegisto"
-                    chkDisplayDataRegisto.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
-                Case "chkDisplayNuipcText"
-                    chkDisplayNuipcText.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
-                Case "chkDisplayReferencia"
-                    chkDisplayReferencia.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
-                Case "strGroupEmail"
-                    txtstrGroupEmail.Text = configLine(1)
-                Case "chktxtMagistrado"
-                    chktxtMagistrado.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
-                Case "chktxtUnidadeOrganica"
-                    chktxtUnidadeOrganica.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
-                Case "chktxtAreaProcessual"
-                    chktxtAreaProcessual.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
-                Case "chktxtApresentante"
-                    chktxtApresentante.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
-                Case "chktxtObservacoes"
-                    chktxtObservacoes.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
-            End Select
-        End While
-
-        ' Fermer le fichier de configuration
-        configFile.Close()
+        Try
+            While Not configFile.EndOfStream
+                ' Every line must contain "=", otherwise reading configLine(1) throws. A value that
+                ' itself contains "=" is cut at that character, so "a=b=c" loads as "b".
+                Dim configLine() As String = configFile.ReadLine().Split("=")
+                Select Case configLine(0)
+                    Case "strHeaderUnidadeComarca"
+                        txtStrHeaderUnidadeComarca.Text = configLine(1)
+                    Case "strHeaderUnidadeNucleo"
+                        txtStrHeaderUnidadeNucleo.Text = configLine(1)
+                    Case "strHeaderUnidadeseccao"
+                        txtStrHeaderUnidadeseccao.Text = configLine(1)
+                    Case "strHeaderExport"
+                        txtStrHeaderExport.Text = configLine(1)
+                    Case "strHeaderLog"
+                        txtStrHeaderLog.Text = configLine(1)
+                    Case "strHeaderQpdf"
+                        txtStrHeaderQpdf.Text = configLine(1)
+                    Case "strHeaderAdmin"
+                        txtStrHeaderAdmin.Text = configLine(1)
+                    Case "strHeaderErrorReport"
+                        txtStrHeaderErrorReport.Text = configLine(1)
+                    Case "strHeaderOutput"
+                        txtStrHeaderOutput.Text = configLine(1)
+                    Case "chkEnableHeader"
+                        ' An empty value counts as checked. Boolean.Parse accepts "True" or "False" in
+                        ' any letter case and throws on anything else. That is why SaveConfiguration
+                        ' writes Checked.ToString().
+                        chkEnableHeader.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
+                    Case "chkSkipMergePDF"
+                        chkSkipMergePDF.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
+                    Case "chkDisplayUnidadeComarca"
+                        chkDisplayUnidadeComarca.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
+                    Case "chkDisplayUnidadeNucleo"
+                        chkDisplayUnidadeNucleo.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
+                    Case "chkDisplayUnidadeseccao"
+                        chkDisplayUnidadeseccao.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
+                    Case "chkDisplayUserName"
+                        chkDisplayUserName.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
+                    Case "chkDisplayDataRegisto"
+                        chkDisplayDataRegisto.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
+                    Case "chkDisplayNuipcText"
+                        chkDisplayNuipcText.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
+                    Case "chkDisplayReferencia"
+                        chkDisplayReferencia.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
+                    Case "strGroupEmail"
+                        txtstrGroupEmail.Text = configLine(1)
+                    Case "chktxtMagistrado"
+                        chktxtMagistrado.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
+                    Case "chktxtUnidadeOrganica"
+                        chktxtUnidadeOrganica.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
+                    Case "chktxtAreaProcessual"
+                        chktxtAreaProcessual.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
+                    Case "chktxtApresentante"
+                        chktxtApresentante.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
+                    Case "chktxtObservacoes"
+                        chktxtObservacoes.Checked = String.IsNullOrEmpty(configLine(1)) OrElse Boolean.Parse(configLine(1))
+                End Select
+            End While
+        Finally
+            ' Fermer le fichier de configuration, also when a line can't be read
+            configFile.Close()
+        End Try
 
     End Sub
 

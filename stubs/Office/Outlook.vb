@@ -234,10 +234,13 @@ Namespace Microsoft.Office.Interop.Outlook
             Me.owner = owner
         End Sub
 
-        ''' <summary>Knows one property: the attachment's content id (PR_ATTACH_CONTENT_ID).</summary>
+        ''' <summary>
+        ''' Knows one property: the attachment's content id (PR_ATTACH_CONTENT_ID). As in Outlook, a
+        ''' property the attachment doesn't have raises an error.
+        ''' </summary>
         Public Function GetProperty(schemaName As String) As Object
-            If schemaName.EndsWith("0x3712001F", StringComparison.OrdinalIgnoreCase) Then Return owner.ContentId
-            Return Nothing
+            If schemaName.EndsWith("0x3712001F", StringComparison.OrdinalIgnoreCase) AndAlso owner.ContentId <> "" Then Return owner.ContentId
+            Throw New COMException("The attachment has no property " & schemaName & ".")
         End Function
     End Class
 

@@ -122,6 +122,8 @@ Public Class ExportTests
             Using entry As New StreamWriter(archive.CreateEntry("sub/leia.txt").Open())
                 entry.Write("leia-me")
             End Using
+            archive.CreateEntry("sub/musica.mp3").Open().Close()
+            archive.CreateEntry("dados.bin").Open().Close()
         End Using
         body.Attachments.Add("pacote.zip", zip.ToArray())
         body.Attachments.Add("slides.pptx", {1, 2, 3})
@@ -139,6 +141,9 @@ Public Class ExportTests
         Assert.Empty(Directory.GetFiles(ExportFolder, "*logo*"))
         Assert.True(File.Exists(Path.Combine(OutputFolder, "2-0Att003_2-4-som.mp3")))
         Assert.NotNull(Message("Video/audio detectados"))
+        ' Unconverted files from the zip are kept, media with the other media.
+        Assert.True(File.Exists(Path.Combine(OutputFolder, "musica.mp3")))
+        Assert.True(File.Exists(Path.Combine(ExportFolder, "dados.bin")))
 
         ' A sheet is exported, then Mono's ReleaseComObject refuses the Excel stand-in.
         body = New BodyBuilder With {.TextBody = "Referência: 123456789"}
@@ -146,6 +151,45 @@ Public Class ExportTests
         form = ScannedForm(body)
         Assert.Throws(Of ArgumentException)(Sub() ClickOn(form.btnExecute))
         Assert.Contains("custas;102", PdfLines(Path.Combine(ExportFolder, "2-0Att000_2-0-contas.pdf")))
+
+        ' So does a message file, whose PDF goes to the export folder whatever its extension's case.
+        Dim forwarded As New MimeMessage() With {.Subject = "Encaminhado", .Body = New TextPart("plain") With {.Text = "mensagem encaminhada"}}
+        forwarded.From.Add(MailboxAddress.Parse("psp@justica.example"))
+        Dim msg As New MemoryStream()
+        forwarded.WriteTo(msg)
+        body = New BodyBuilder With {.TextBody = "Referência: 123456789"}
+        body.Attachments.Add("Encaminhado.MSG", msg.ToArray())
+        form = ScannedForm(body)
+        Assert.Throws(Of ArgumentException)(Sub() ClickOn(form.btnExecute))
+        Assert.Contains("mensagem encaminhada", PdfLines(Path.Combine(ExportFolder, "2-0Att000_2-0-Encaminhado.pdf")))
+    End Sub
+
+    <Fact>
+    Public Sub MergeIsAwaitedAndAFailedOneIsNeitherSharedNorLogged()
+        TestHost.Reset()
+        ' A merge that outlasts the two-second pause.
+        Dim qpdf = Path.Combine(Home, "AlreVo", "ExportarEmails", "qpdf", "qpdf.exe")
+        File.Move(qpdf, qpdf & ".real")
+        File.WriteAllText(qpdf, "#!/bin/bash" & vbLf & "sleep 3" & vbLf & "exec ""$0.real"" ""$@""" & vbLf)
+        Process.Start("chmod", "+x """ & qpdf & """").WaitForExit()
+        Dim form = ScannedForm(MailWithNote())
+        form.rdoEmail1.Checked = True
+        Assert.Throws(Of ArgumentException)(Sub() ClickOn(form.btnExecute))
+        Dim sharedPdf = Path.Combine(Home, "partilhado.pdf")
+        Using output = File.Create(sharedPdf)
+            CType(MimeMessage.Load(Directory.GetFiles(Path.Combine(Mailbox, "Sent")).Single()).Attachments.Single(), MimePart).Content.DecodeTo(output)
+        End Using
+        Assert.Equal(2, PageCount(sharedPdf))
+
+        ' A damaged PDF attachment: qpdf fails, so the mail is neither flagged nor counted.
+        TestHost.Reset()
+        Dim body = MailWithNote()
+        body.Attachments.Add("danificado.pdf", System.Text.Encoding.UTF8.GetBytes("isto nao e um pdf"))
+        form = ScannedForm(body)
+        ClickOn(form.btnExecute)
+        Assert.NotNull(Message("123456789.pdf não foi criado"))
+        Assert.Empty(File.ReadAllLines(Path.Combine(ConfigFolder, "log.txt")))
+        Assert.True(Outlook.Application.OpenMailbox(Mailbox).Single().UnRead)
     End Sub
 
     <Fact>

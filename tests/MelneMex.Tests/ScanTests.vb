@@ -15,7 +15,7 @@ Public Class ScanTests
         SelectMails("caso")
         Dim form = ExportarEmail()
 
-        Assert.Equal({"123/24.5PBLRS", "4567/23.0GAVFX", "4567/23.0GAVFX"}, form.lstResults.Items.Cast(Of String)().ToArray())
+        Assert.Equal({"123/24.5PBLRS", "4567/23.0GAVFX"}, form.lstResults.Items.Cast(Of String)().ToArray())
         Assert.Equal({"123456789"}, form.lstResultsRef.Items.Cast(Of String)().ToArray())
         Assert.Equal("123/24.5PBLRS", form.txtResultDetails.Text)
         Assert.Equal("123456789", form.txtResultDetailsRef.Text)
@@ -98,6 +98,18 @@ Public Class ScanTests
         Assert.Empty(ExportarEmail().lstResults.Items)
         Assert.NotNull(Message("No Content|"))
         Application.OpenForms.OfType(Of frmPesquisaN)().Single().Close()
+
+        ' A damaged PDF attachment and blank or malformed pattern lines are passed over.
+        File.AppendAllLines(Path.Combine(ConfigFolder, "regex_nuipc.txt"), {"", "([0-9]"})
+        Dim body As New BodyBuilder With {.TextBody = "Referência: 123456789"}
+        body.Attachments.Add("auto.pdf", System.Text.Encoding.UTF8.GetBytes("isto nao e um pdf"))
+        WriteMail("danificado", "Processo 55/24.0PBLRS", body)
+        SelectMails("danificado")
+        Dim scanned = ExportarEmail()
+        Assert.Equal({"55/24.0PBLRS"}, scanned.lstResults.Items.Cast(Of String)().ToArray())
+        Assert.Equal({"123456789"}, scanned.lstResultsRef.Items.Cast(Of String)().ToArray())
+        Assert.False(File.Exists(Path.Combine(Path.GetTempPath(), "auto.pdf")))
+        scanned.Close()
 
         WriteCaseMail()
         SelectMails("caso")

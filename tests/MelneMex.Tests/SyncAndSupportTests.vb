@@ -34,9 +34,11 @@ Public Class SyncAndSupportTests
     End Sub
 
     <Fact>
-    Public Sub AMissingScriptIsLoggedAndTheNextOnesStillRun()
+    Public Sub AMissingOrFailingScriptIsLoggedAndTheNextOnesStillRun()
         TestHost.Reset()
         File.Delete(Path.Combine(Home, "OJTools", "ExportarEmails", "scripts", "SCMagistrado.exe"))
+        ' This one fails before it writes its status file.
+        File.WriteAllText(Path.Combine(Home, "OJTools", "ExportarEmails", "scripts", "SCAreaProcessual.exe"), "#!/bin/bash" & vbLf & "exit 1" & vbLf)
         Dim form = ExportarEmail()
 
         Sincronizar(form)
@@ -44,6 +46,8 @@ Public Class SyncAndSupportTests
         Assert.Contains("Script 'SCMagistrado.exe' not found.", File.ReadAllText(Path.Combine(ConfigFolder, "error_log.txt")))
         Assert.Equal("", form.txtMagistrado.Text)
         Assert.Equal("1.ª Secção do DIAP", form.txtUnidadeOrganica.Text)
+        Assert.Contains("status_SCAreaProcessual.txt", File.ReadAllText(Path.Combine(ConfigFolder, "error_log.txt")))
+        Assert.Equal("PSP Loures", form.txtApresentante.Text)
         Assert.Equal("Urgente", form.txtObservacoes.Text)
     End Sub
 
