@@ -415,16 +415,11 @@ Partial Public Class frmPesquisaN
         Clipboard.SetText(strFileName)
         ' rdoEmail both prints and e-mails; rdoEmail1 only e-mails.
         If rdoPrint.Checked Then
-
-            Threading.Thread.Sleep(2000)
             PrintPDF(pdfFilePath)
         ElseIf rdoEmail.Checked Then
-            Threading.Thread.Sleep(2000)
             PrintPDF(pdfFilePath)
             EmailPDF(pdfFilePath, nstrHeaderText)
         ElseIf rdoEmail1.Checked Then
-            Threading.Thread.Sleep(2000)
-
             EmailPDF(pdfFilePath, nstrHeaderText)
         End If
 

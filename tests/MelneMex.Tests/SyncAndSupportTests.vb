@@ -43,10 +43,11 @@ Public Class SyncAndSupportTests
 
         Sincronizar(form)
 
-        Assert.Contains("Script 'SCMagistrado.exe' not found.", File.ReadAllText(Path.Combine(ConfigFolder, "error_log.txt")))
+        Dim errors = File.ReadAllText(Path.Combine(ConfigFolder, "error_log.txt"))
+        Assert.Contains("Script 'SCMagistrado.exe' not found.", errors)
         Assert.Equal("", form.txtMagistrado.Text)
         Assert.Equal("1.ª Secção do DIAP", form.txtUnidadeOrganica.Text)
-        Assert.Contains("status_SCAreaProcessual.txt", File.ReadAllText(Path.Combine(ConfigFolder, "error_log.txt")))
+        Assert.Contains("status_SCAreaProcessual.txt", errors)
         Assert.Equal("PSP Loures", form.txtApresentante.Text)
         Assert.Equal("Urgente", form.txtObservacoes.Text)
     End Sub
