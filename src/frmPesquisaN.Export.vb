@@ -215,7 +215,7 @@ Partial Public Class frmPesquisaN
             NUIPCText = ""
         End If
         Dim UnidadeComarca As String = txtStrHeaderUnidadeComarca.Text
-        Dim UnidadeNucleomoede As String = txtStrHeaderUnidadeNucleo.Text
+        Dim UnidadeNucleo As String = txtStrHeaderUnidadeNucleo.Text
         Dim UnidadeSeccao As String = txtStrHeaderUnidadeseccao.Text
 
         Dim Magistrado As String = txtMagistrado.Text
@@ -245,11 +245,11 @@ Partial Public Class frmPesquisaN
             End If
 
             If chkDisplayUnidadeNucleo.Checked Then
-                If Not String.IsNullOrEmpty(UnidadeNucleomoede) Then
+                If Not String.IsNullOrEmpty(UnidadeNucleo) Then
                     If Not String.IsNullOrEmpty(headerText.ToString) Then
                         headerText.Append(" - ")
                     End If
-                    headerText.Append(UnidadeNucleomoede)
+                    headerText.Append(UnidadeNucleo)
                 End If
             End If
             If chkDisplayUnidadeseccao.Checked Then

@@ -6,7 +6,7 @@ Partial Public Class frmPesquisaN
     Private Shared Function ShellExecute(ByVal hwnd As IntPtr, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
     End Function
 
-    Private Sub SendEmailWithAttachmentsAndPrint()
+    Private Sub PrintExportedPDF()
 
         Dim strHeaderExport As String = txtStrHeaderExport.Text
         ' No separator is added, so a folder typed in the text box must end with a path

@@ -339,7 +339,7 @@ Partial Public Class frmPesquisaN
     ''' Replaces the header text with the clipboard text. An empty or non-text clipboard leaves the
     ''' box unchanged.
     ''' </summary>
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnPasteFromClipboard.Click
+    Private Sub BtnPasteFromClipboard_Click(sender As Object, e As EventArgs) Handles btnPasteFromClipboard.Click
         ' Vérifier s'il y a du texte dans le presse-papier
         If Clipboard.ContainsText() Then
             ' Récupérer le texte du presse-papier
@@ -415,7 +415,7 @@ Partial Public Class frmPesquisaN
     ''' <summary>
     ''' Same rule as the NUIPC copy buttons, for the reference.
     ''' </summary>
-    Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles Button1.Click, Button2.Click
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click, Button2.Click
         CopyText(txtResultDetailsRef.Text)
     End Sub
 
@@ -547,7 +547,7 @@ Partial Public Class frmPesquisaN
             ' Code à exécuter lorsque rdoPrint.Checked est  true
             SaveAndMergeEmails()
             ' Only the Print mode prints after merging.
-            SendEmailWithAttachmentsAndPrint()
+            PrintExportedPDF()
             Me.Close()
         ElseIf rdoEmail.Checked Then
             ' This is the only mode that leaves the form open after running.
@@ -601,7 +601,7 @@ Partial Public Class frmPesquisaN
             selectedOption = "Print"
             ' Code à exécuter lorsque rdoPrint.Checked est  true
             SaveAndMergeEmails()
-            SendEmailWithAttachmentsAndPrint()
+            PrintExportedPDF()
             Me.Close()
         ElseIf rdoEmail.Checked Then
             selectedOption = "Email"
