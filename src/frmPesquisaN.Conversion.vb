@@ -8,7 +8,6 @@ Partial Public Class frmPesquisaN
     ' Conversão de documentos para PDF
     Private Sub ConvertFileToPDF(filePath As String, strFolderPath As String, Optional i As Integer = 0, Optional j As Integer = 0, Optional ByRef Counter As Integer = 0)
 
-        Dim strHeaderText As String = txtStrHeaderExport.Text
         'Obtenha a extensão do arquivo
         Dim fileExtension As String = LCase(Path.GetExtension(filePath))
         'Obtenha o nome do arquivo sem a extensão

@@ -134,11 +134,10 @@ Partial Public Class frmPesquisaN
 
         If chkSkipMergePDF.Checked Then
             For Each pdfFile As String In Directory.GetFiles(folderPath, "*.pdf")
-                Dim fileName As String = CType(pdfFile, String)
                 ' Without merging, each PDF is copied individually, overwriting same-named files
                 ' in the output folder.
-                Dim destFile As String = Path.Combine(outputFolderPath, Path.GetFileName(fileName))
-                File.Copy(fileName, destFile, True)
+                Dim destFile As String = Path.Combine(outputFolderPath, Path.GetFileName(pdfFile))
+                File.Copy(pdfFile, destFile, True)
             Next
         Else
             MergePDFs(qpdfPath, folderPath, outputFolderPath)

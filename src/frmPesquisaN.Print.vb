@@ -16,12 +16,9 @@ Partial Public Class frmPesquisaN
         ' Verificar se o arquivo é um PDF
         If System.IO.Path.GetExtension(strfilename) = ".pdf" Then
             ' Imprimir o documento na impressora padrao de pdf
-            Dim result As Long
-            result = ShellExecute(0, "print", strfilename, vbNullString, vbNullString, vbHide)
+            ShellExecute(0, "print", strfilename, vbNullString, vbNullString, vbHide)
             ' Blocks the calling thread, so the form freezes while printing starts.
             WaitSeconds(5)
-            On Error Resume Next
-            On Error GoTo 0
         End If
 
     End Sub

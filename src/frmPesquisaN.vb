@@ -196,93 +196,79 @@ Partial Public Class frmPesquisaN
 
 
             ' Écrire la propriété chkEnableHeader
-            Dim chkEnableHeaderValue As String = chkEnableHeader.Checked.ToString()
             ' This writer and every one after it open in append mode. Only the first writer,
             ' opened with False, may truncate, otherwise old settings would pile up at the end of
             ' the file.
             Using writer As New StreamWriter(configFilePath, True)
-                writer.WriteLine("chkEnableHeader=" & chkEnableHeaderValue)
+                writer.WriteLine("chkEnableHeader=" & chkEnableHeader.Checked.ToString())
             End Using
 
             ' Écrire la propriété chkSkipMergePDF
-            Dim chkSkipMergePDFValue As String = chkSkipMergePDF.Checked.ToString()
             Using writer As New StreamWriter(configFilePath, True)
-                writer.WriteLine("chkSkipMergePDF=" & chkSkipMergePDFValue)
+                writer.WriteLine("chkSkipMergePDF=" & chkSkipMergePDF.Checked.ToString())
             End Using
 
             ' Écrire la propriété chkDisplayUnidadeComarca
-            Dim chkDisplayUnidadeComarcaValue As String = chkDisplayUnidadeComarca.Checked.ToString()
             Using writer As New StreamWriter(configFilePath, True)
-                writer.WriteLine("chkDisplayUnidadeComarca=" & chkDisplayUnidadeComarcaValue)
+                writer.WriteLine("chkDisplayUnidadeComarca=" & chkDisplayUnidadeComarca.Checked.ToString())
             End Using
 
             ' Écrire la propriété chkDisplayUnidadeNucleo
-            Dim chkDisplayUnidadeNucleoValue As String = chkDisplayUnidadeNucleo.Checked.ToString()
             Using writer As New StreamWriter(configFilePath, True)
-                writer.WriteLine("chkDisplayUnidadeNucleo=" & chkDisplayUnidadeNucleoValue)
+                writer.WriteLine("chkDisplayUnidadeNucleo=" & chkDisplayUnidadeNucleo.Checked.ToString())
             End Using
 
             ' Écrire la propriété chkDisplayUnidadeseccao
-            Dim chkDisplayUnidadeseccaoValue As String = chkDisplayUnidadeseccao.Checked.ToString()
             Using writer As New StreamWriter(configFilePath, True)
-                writer.WriteLine("chkDisplayUnidadeseccao=" & chkDisplayUnidadeseccaoValue)
+                writer.WriteLine("chkDisplayUnidadeseccao=" & chkDisplayUnidadeseccao.Checked.ToString())
             End Using
 
             ' Écrire la propriété chkDisplayUserName
-            Dim chkDisplayUserNameValue As String = chkDisplayUserName.Checked.ToString()
             Using writer As New StreamWriter(configFilePath, True)
-                writer.WriteLine("chkDisplayUserName=" & chkDisplayUserNameValue)
+                writer.WriteLine("chkDisplayUserName=" & chkDisplayUserName.Checked.ToString())
             End Using
 
             ' Écrire la propriété chkDisplayDataRegisto
-            Dim chkDisplayDataRegistoValue As String = chkDisplayDataRegisto.Checked.ToString()
             Using writer As New StreamWriter(configFilePath, True)
-                writer.WriteLine("chkDisplayDataRegisto=" & chkDisplayDataRegistoValue)
+                writer.WriteLine("chkDisplayDataRegisto=" & chkDisplayDataRegisto.Checked.ToString())
             End Using
 
             ' Écrire la propriété chkDisplayNuipcText
-            Dim chkDisplayNuipcTextValue As String = chkDisplayNuipcText.Checked.ToString()
             Using writer As New StreamWriter(configFilePath, True)
-                writer.WriteLine("chkDisplayNuipcText=" & chkDisplayNuipcTextValue)
+                writer.WriteLine("chkDisplayNuipcText=" & chkDisplayNuipcText.Checked.ToString())
             End Using
 
             ' Écrire la propriété chkDisplayReferencia
-            Dim chkDisplayReferenciaValue As String = chkDisplayReferencia.Checked.ToString()
             Using writer As New StreamWriter(configFilePath, True)
-                writer.WriteLine("chkDisplayReferencia=" & chkDisplayReferenciaValue)
+                writer.WriteLine("chkDisplayReferencia=" & chkDisplayReferencia.Checked.ToString())
             End Using
 
 
             ' Écrire la propriété chktxtMagistrado
-            Dim chktxtMagistradoValue As String = chktxtMagistrado.Checked.ToString()
             Using writer As New StreamWriter(configFilePath, True)
-                writer.WriteLine("chktxtMagistrado=" & chktxtMagistradoValue)
+                writer.WriteLine("chktxtMagistrado=" & chktxtMagistrado.Checked.ToString())
             End Using
 
             ' Écrire la propriété chktxtUnidadeOrganica
-            Dim chktxtUnidadeOrganicaValue As String = chktxtUnidadeOrganica.Checked.ToString()
             Using writer As New StreamWriter(configFilePath, True)
-                writer.WriteLine("chktxtUnidadeOrganica=" & chktxtUnidadeOrganicaValue)
+                writer.WriteLine("chktxtUnidadeOrganica=" & chktxtUnidadeOrganica.Checked.ToString())
             End Using
 
 
             ' Écrire la propriété chktxtAreaProcessual
-            Dim chktxtAreaProcessualValue As String = chktxtAreaProcessual.Checked.ToString()
             Using writer As New StreamWriter(configFilePath, True)
-                writer.WriteLine("chktxtAreaProcessual=" & chktxtAreaProcessualValue)
+                writer.WriteLine("chktxtAreaProcessual=" & chktxtAreaProcessual.Checked.ToString())
             End Using
 
 
             ' Écrire la propriété chktxtApresentante
-            Dim chktxtApresentanteValue As String = chktxtApresentante.Checked.ToString()
             Using writer As New StreamWriter(configFilePath, True)
-                writer.WriteLine("chktxtApresentante=" & chktxtApresentanteValue)
+                writer.WriteLine("chktxtApresentante=" & chktxtApresentante.Checked.ToString())
             End Using
 
             ' Écrire la propriété chktxtObservacoes
-            Dim chktxtObservacoesValue As String = chktxtObservacoes.Checked.ToString()
             Using writer As New StreamWriter(configFilePath, True)
-                writer.WriteLine("chktxtObservacoes=" & chktxtObservacoesValue)
+                writer.WriteLine("chktxtObservacoes=" & chktxtObservacoes.Checked.ToString())
             End Using
 
             ' The path is shown so the user can find the file that was written.
@@ -536,11 +522,9 @@ Partial Public Class frmPesquisaN
     ''' </summary>
     Private Sub BtnExecute_Click(sender As Object, e As EventArgs) Handles btnExecute.Click
         ' Stocker les valeurs des textbox dans des variables
-        Dim staticCaseNumberText As String = txtResultDetails.Text
-        Dim staticHeaderText As String = txtnstrHeaderText.Text
         ' Stored in the public field before the export is called, so the header text is already
         ' set while it runs.
-        nstrHeaderText = staticHeaderText
+        nstrHeaderText = txtnstrHeaderText.Text
         Dim selectedOption As String = ""
         If rdoPrint.Checked Then
             selectedOption = "Print"
@@ -593,9 +577,7 @@ Partial Public Class frmPesquisaN
     ''' </summary>
     Private Sub BtnExecutefull_Click(sender As Object, e As EventArgs) Handles btnExecutefull.Click
         ' Stocker les valeurs des textbox dans des variables
-        Dim staticCaseNumberText As String = txtResultDetails.Text
-        Dim staticHeaderText As String = txtnstrHeaderText.Text
-        nstrHeaderText = staticHeaderText
+        nstrHeaderText = txtnstrHeaderText.Text
         Dim selectedOption As String = ""
         If rdoPrint.Checked Then
             selectedOption = "Print"
