@@ -491,7 +491,7 @@ Partial Public Class frmPesquisaN
 
             ' Create Outlook application and mail item objects
             objOutlook = CreateObject("Outlook.Application")
-            objMail = objOutlook.CreateItem(0)
+            objMail = objOutlook.CreateItem(Outlook.OlItemType.olMailItem)
 
             With objMail
                 .To = strGroupEmail

@@ -94,7 +94,7 @@ Partial Public Class frmPesquisaN
                 End Select
             End While
         Finally
-            ' Fermer le fichier de configuration, also when a line can't be read
+            ' Fermer le fichier de configuration
             configFile.Close()
         End Try
 
@@ -304,8 +304,8 @@ Partial Public Class frmPesquisaN
 
         If Not OLApp Is Nothing Then
             Dim OlMail
-            ' 0 is Outlook's olMailItem. Display only shows the draft; nothing is sent.
-            OlMail = OLApp.CreateItem(0)
+            ' Display only shows the draft; nothing is sent.
+            OlMail = OLApp.CreateItem(Microsoft.Office.Interop.Outlook.OlItemType.olMailItem)
             With OlMail
                 .To = strEmail
                 .Subject = "Questão sobre o Suplemento Exportar para PDF"

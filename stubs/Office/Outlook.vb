@@ -6,6 +6,10 @@ Imports MimeKit
 
 Namespace Microsoft.Office.Interop.Outlook
 
+    Public Enum OlItemType
+        olMailItem = 0
+    End Enum
+
     Public Enum OlSaveAsType
         olMHTML = 10
     End Enum
@@ -38,7 +42,7 @@ Namespace Microsoft.Office.Interop.Outlook
             Return SharedExplorer
         End Function
 
-        Public Function CreateItem(itemType As Integer) As MailItem
+        Public Function CreateItem(itemType As OlItemType) As MailItem
             Return New MailItem()
         End Function
 
